@@ -1,0 +1,34 @@
+Imports System.IO
+
+Public Class Form2
+
+    'インポート：8項目そろった色データファイルで stonecolor.txt を置き換えます
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Try
+            OpenFileDialog1.Filter = "テキストファイル(*.txt)|*.txt"
+            OpenFileDialog1.FileName = ""
+            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+            Dim gyou() As String = File.ReadAllLines(OpenFileDialog1.FileName, System.Text.Encoding.GetEncoding("shift_jis"))
+            For i As Integer = 0 To gyou.Length - 1
+                If gyou(i).Split(",").Length < 8 Then
+                    MessageBox.Show((i + 1) & "行目の項目が8個ありません。色データファイルを確認してください。")
+                    Exit Sub
+                End If
+            Next
+            If MessageBox.Show("現在の色データを置き換えますがよろしいですか？", "注意", MessageBoxButtons.OKCancel) = DialogResult.Cancel Then
+                Exit Sub
+            End If
+            File.Copy(OpenFileDialog1.FileName, Form1.mPath & "\stonecolor.txt", True)
+            Form1.s_ColorDataIn()
+            Form1.s_ZenStoneSample()
+            Form1.s_stonehyoji()
+            MessageBox.Show("色データをインポートしました")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+End Class
