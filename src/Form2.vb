@@ -7,8 +7,15 @@ Public Class Form2
         Try
             OpenFileDialog1.Filter = "テキストファイル(*.txt)|*.txt"
             OpenFileDialog1.FileName = ""
-            If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
-            Dim gyou() As String = File.ReadAllLines(OpenFileDialog1.FileName, System.Text.Encoding.GetEncoding("shift_jis"))
+            If OpenFileDialog1.ShowDialog() = DialogResult.OK Then s_Iroimport(OpenFileDialog1.FileName)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    Public Sub s_Iroimport(ByVal fileName As String)
+        Try
+            Dim gyou() As String = File.ReadAllLines(fileName, System.Text.Encoding.GetEncoding("shift_jis"))
             For i As Integer = 0 To gyou.Length - 1
                 If gyou(i).Split(",").Length < 8 Then
                     MessageBox.Show((i + 1) & "行目の項目が8個ありません。色データファイルを確認してください。")
@@ -18,7 +25,7 @@ Public Class Form2
             If MessageBox.Show("現在の色データを置き換えますがよろしいですか？", "注意", MessageBoxButtons.OKCancel) = DialogResult.Cancel Then
                 Exit Sub
             End If
-            File.Copy(OpenFileDialog1.FileName, Form1.mPath & "\stonecolor.txt", True)
+            File.Copy(fileName, Form1.mPath & "\stonecolor.txt", True)
             Form1.s_ColorDataIn()
             Form1.s_ZenStoneSample()
             Form1.s_stonehyoji()
