@@ -8,6 +8,8 @@ Imports Special_Blink_desiner
 ''' comes up: with the next queued answer, or by closing it. The texts of the message boxes
 ''' closed so far are kept in Mieta.
 ''' </summary>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Module Gamen
 
     Public Kotae As New Queue(Of Action(Of Form))

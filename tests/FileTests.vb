@@ -1,0 +1,43 @@
+Imports Special_Blink_desiner
+
+Public Class FileTests
+
+    <Fact>
+    Public Sub Sample_OpensTheBuiltInDesign()
+        RunUI(Sub()
+                  Dim f1 = Hajime()
+                  f1.Button11.PerformClick()
+                  Assert.Equal("Sample_1.txt", f1.openfilename)
+                  Assert.Equal("44", f1.Label7.Text)
+                  Assert.Equal(44, Enumerable.Range(1, f1.sinKariDB.GetUpperBound(1)).Count(Function(k) f1.sinKariDB(3, k) = 1))
+                  Assert.Equal("円", f1.ZuColorDB(0, 1))
+                  Assert.Equal(New Size(168, 168), f1.PictureBox1.Image.Size)
+              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndOpen_KeepTheDesign()
+        RunUI(Sub()
+                  Dim f1 = Hajime()
+                  f1.Button11.PerformClick()
+                  Kotae.Enqueue(Sub(f) f.Close())
+                  OK()
+                  f1.Button5.PerformClick()
+                  Assert.Equal(Special_Blink_desiner.My.Resources.SampleTextFile1 & vbCrLf,
+                               File.ReadAllText(Path.Combine("stone", "Sample_1.txt"), Text.Encoding.GetEncoding("shift_jis")))
+                  Assert.False(f1.dataSaveFlug)
+
+                  f1.Button13.PerformClick()
+                  ReDim f1.ZuColorDB(6, 0)
+                  Assert.Equal("0", f1.Label7.Text)
+                  Dim f4 As New Form4
+                  f4.Owner = f1
+                  f4.Show()
+                  f4.ListView1.Items(0).Selected = True
+                  f4.Button1.PerformClick()
+                  Assert.Equal("44", f1.Label7.Text)
+                  Assert.Equal("Sample_1.txt", f1.openfilename)
+                  Assert.Equal({"円", "21", "21", "100"}, {f1.ZuColorDB(0, 1), f1.ZuColorDB(1, 1), f1.ZuColorDB(6, 1), f1.ZuColorDB(2, 1)})
+              End Sub)
+    End Sub
+End Class
