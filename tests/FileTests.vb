@@ -21,7 +21,7 @@ Public Class FileTests
                   Dim f1 = Hajime()
                   f1.Button11.PerformClick()
                   Kotae.Enqueue(Sub(f) f.Close())
-                  OK()
+                  Ans(DialogResult.OK)
                   f1.Button5.PerformClick()
                   Assert.Equal(Special_Blink_desiner.My.Resources.SampleTextFile1 & vbCrLf,
                                File.ReadAllText(Path.Combine("stone", "Sample_1.txt"), Text.Encoding.GetEncoding("shift_jis")))

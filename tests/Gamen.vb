@@ -58,14 +58,16 @@ Public Module Gamen
         Next
     End Sub
 
-    ''' <summary>Answers the next dialog with OK.</summary>
-    Public Sub OK()
-        Kotae.Enqueue(Sub(f) f.DialogResult = DialogResult.OK)
+    ''' <summary>Answers the next dialog with r.</summary>
+    Public Sub Ans(r As DialogResult)
+        Kotae.Enqueue(Sub(f) f.DialogResult = r)
     End Sub
 
     ''' <summary>The running main window, after its Load (member-ID prompt and message closed).</summary>
     Public Function Hajime() As Form1
         Dim f1 As Form1 = Special_Blink_desiner.My.MyProject.Forms.Form1
+        ' The real pointer stays off the window, so only the test's own mouse events reach the board.
+        Cursor.Position = New Point(0, 0)
         f1.Show()
         Application.DoEvents()
         Return f1
