@@ -16,6 +16,8 @@ Public Class Form7
         Try
             PrintDialog1.Document = PrintDocument1
             If PrintDialog1.ShowDialog() = DialogResult.OK Then
+                'プレビューが差し替えた PrintController を、プリンタへ出すものに戻します
+                PrintDocument1.PrintController = New StandardPrintController()
                 PrintDocument1.Print()
             End If
         Catch ex As Exception

@@ -241,7 +241,7 @@ Partial Class Form8
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.TopMost = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
-        Me.Location = New System.Drawing.Point(20, 400)
+        Me.Location = New System.Drawing.Point(20, 420)
         Me.Name = "Form8"
         Me.Text = "下絵"
         Me.TabControl1.ResumeLayout(False)
