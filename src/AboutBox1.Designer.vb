@@ -34,24 +34,28 @@ Partial Class AboutBox1
         Me.LabelProductName.Location = New System.Drawing.Point(15, 15)
         Me.LabelProductName.Name = "LabelProductName"
         Me.LabelProductName.Size = New System.Drawing.Size(330, 20)
+        Me.LabelProductName.TabIndex = 0
         '
         'LabelVersion
         '
         Me.LabelVersion.Location = New System.Drawing.Point(15, 40)
         Me.LabelVersion.Name = "LabelVersion"
         Me.LabelVersion.Size = New System.Drawing.Size(330, 20)
+        Me.LabelVersion.TabIndex = 1
         '
         'LabelCopyright
         '
         Me.LabelCopyright.Location = New System.Drawing.Point(15, 65)
         Me.LabelCopyright.Name = "LabelCopyright"
         Me.LabelCopyright.Size = New System.Drawing.Size(330, 20)
+        Me.LabelCopyright.TabIndex = 2
         '
         'TextBoxDescription
         '
         Me.TextBoxDescription.Location = New System.Drawing.Point(15, 95)
         Me.TextBoxDescription.Name = "TextBoxDescription"
         Me.TextBoxDescription.Size = New System.Drawing.Size(330, 80)
+        Me.TextBoxDescription.TabIndex = 3
         Me.TextBoxDescription.Multiline = True
         Me.TextBoxDescription.ReadOnly = True
         Me.TextBoxDescription.ScrollBars = System.Windows.Forms.ScrollBars.Both
@@ -61,6 +65,7 @@ Partial Class AboutBox1
         Me.OKButton.Location = New System.Drawing.Point(265, 185)
         Me.OKButton.Name = "OKButton"
         Me.OKButton.Size = New System.Drawing.Size(80, 30)
+        Me.OKButton.TabIndex = 4
         Me.OKButton.Text = "OK"
         Me.OKButton.DialogResult = System.Windows.Forms.DialogResult.Cancel
         '

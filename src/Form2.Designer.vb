@@ -34,6 +34,7 @@ Partial Class Form2
         Me.Label1.Location = New System.Drawing.Point(15, 15)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(330, 45)
+        Me.Label1.TabIndex = 0
         Me.Label1.Text = "ストーン色データ（stonecolor.txt）をインポートします。1行に1色、8項目（カンマ区切り）です。"
         '
         'Button1
@@ -41,6 +42,7 @@ Partial Class Form2
         Me.Button1.Location = New System.Drawing.Point(15, 70)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(150, 30)
+        Me.Button1.TabIndex = 1
         Me.Button1.Text = "インポート"
         '
         'Button2
@@ -48,6 +50,7 @@ Partial Class Form2
         Me.Button2.Location = New System.Drawing.Point(245, 70)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(100, 30)
+        Me.Button2.TabIndex = 2
         Me.Button2.Text = "閉じる"
         '
         'Form2

@@ -39,6 +39,7 @@ Partial Class Form3
         Me.Label1.Location = New System.Drawing.Point(20, 20)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(80, 20)
+        Me.Label1.TabIndex = 0
         Me.Label1.Text = "幅(mm)"
         '
         'TextBox1
@@ -46,6 +47,7 @@ Partial Class Form3
         Me.TextBox1.Location = New System.Drawing.Point(110, 17)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(100, 20)
+        Me.TextBox1.TabIndex = 1
         Me.TextBox1.Text = "100"
         '
         'Label2
@@ -53,6 +55,7 @@ Partial Class Form3
         Me.Label2.Location = New System.Drawing.Point(20, 50)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(80, 20)
+        Me.Label2.TabIndex = 2
         Me.Label2.Text = "高さ(mm)"
         '
         'TextBox2
@@ -60,6 +63,7 @@ Partial Class Form3
         Me.TextBox2.Location = New System.Drawing.Point(110, 47)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(100, 20)
+        Me.TextBox2.TabIndex = 3
         Me.TextBox2.Text = "100"
         '
         'Label3
@@ -67,6 +71,7 @@ Partial Class Form3
         Me.Label3.Location = New System.Drawing.Point(20, 80)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(80, 20)
+        Me.Label3.TabIndex = 4
         Me.Label3.Text = "ストーン"
         '
         'ComboBox1
@@ -74,6 +79,7 @@ Partial Class Form3
         Me.ComboBox1.Location = New System.Drawing.Point(110, 77)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(100, 20)
+        Me.ComboBox1.TabIndex = 5
         Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'Label4
@@ -81,6 +87,7 @@ Partial Class Form3
         Me.Label4.Location = New System.Drawing.Point(20, 110)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(80, 20)
+        Me.Label4.TabIndex = 6
         Me.Label4.Text = "埋め方"
         '
         'ComboBox2
@@ -88,6 +95,7 @@ Partial Class Form3
         Me.ComboBox2.Location = New System.Drawing.Point(110, 107)
         Me.ComboBox2.Name = "ComboBox2"
         Me.ComboBox2.Size = New System.Drawing.Size(130, 20)
+        Me.ComboBox2.TabIndex = 7
         Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboBox2.Items.AddRange(New Object() {"整列埋め", "並行埋め（横）", "並行埋め（縦）"})
         '
@@ -96,6 +104,7 @@ Partial Class Form3
         Me.Button1.Location = New System.Drawing.Point(40, 150)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(90, 30)
+        Me.Button1.TabIndex = 8
         Me.Button1.Text = "作成"
         '
         'Button2
@@ -103,6 +112,7 @@ Partial Class Form3
         Me.Button2.Location = New System.Drawing.Point(140, 150)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(90, 30)
+        Me.Button2.TabIndex = 9
         Me.Button2.Text = "キャンセル"
         Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
         '

@@ -32,6 +32,7 @@ Partial Class Form5
         Me.ListView1.Location = New System.Drawing.Point(10, 10)
         Me.ListView1.Name = "ListView1"
         Me.ListView1.Size = New System.Drawing.Size(360, 300)
+        Me.ListView1.TabIndex = 0
         Me.ListView1.FullRowSelect = True
         Me.ListView1.GridLines = True
         Me.ListView1.View = System.Windows.Forms.View.Details
@@ -41,6 +42,7 @@ Partial Class Form5
         Me.Label1.Location = New System.Drawing.Point(10, 320)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(250, 20)
+        Me.Label1.TabIndex = 1
         Me.Label1.Text = "合計："
         '
         'Button1
@@ -48,6 +50,7 @@ Partial Class Form5
         Me.Button1.Location = New System.Drawing.Point(290, 315)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(80, 30)
+        Me.Button1.TabIndex = 2
         Me.Button1.Text = "閉じる"
         '
         'Form5

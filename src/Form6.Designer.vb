@@ -33,6 +33,7 @@ Partial Class Form6
         Me.Label1.Location = New System.Drawing.Point(20, 20)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(200, 20)
+        Me.Label1.TabIndex = 0
         Me.Label1.Text = "会員IDを入力してください"
         '
         'TextBox1
@@ -40,12 +41,14 @@ Partial Class Form6
         Me.TextBox1.Location = New System.Drawing.Point(20, 45)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(200, 20)
+        Me.TextBox1.TabIndex = 1
         '
         'Button1
         '
         Me.Button1.Location = New System.Drawing.Point(30, 80)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(90, 30)
+        Me.Button1.TabIndex = 2
         Me.Button1.Text = "OK"
         '
         'Button2
@@ -53,6 +56,7 @@ Partial Class Form6
         Me.Button2.Location = New System.Drawing.Point(130, 80)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(90, 30)
+        Me.Button2.TabIndex = 3
         Me.Button2.Text = "キャンセル"
         Me.Button2.DialogResult = System.Windows.Forms.DialogResult.Cancel
         '

@@ -35,6 +35,7 @@ Partial Class Form7
         Me.PrintPreviewControl1.Location = New System.Drawing.Point(10, 10)
         Me.PrintPreviewControl1.Name = "PrintPreviewControl1"
         Me.PrintPreviewControl1.Size = New System.Drawing.Size(560, 480)
+        Me.PrintPreviewControl1.TabIndex = 0
         Me.PrintPreviewControl1.Document = Me.PrintDocument1
         Me.PrintPreviewControl1.Zoom = 0.5R
         '
@@ -43,6 +44,7 @@ Partial Class Form7
         Me.Button1.Location = New System.Drawing.Point(380, 500)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(90, 30)
+        Me.Button1.TabIndex = 1
         Me.Button1.Text = "印刷"
         '
         'Button2
@@ -50,6 +52,7 @@ Partial Class Form7
         Me.Button2.Location = New System.Drawing.Point(480, 500)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(90, 30)
+        Me.Button2.TabIndex = 2
         Me.Button2.Text = "閉じる"
         '
         'Form7

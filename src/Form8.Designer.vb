@@ -60,6 +60,7 @@ Partial Class Form8
         Me.TabControl1.Location = New System.Drawing.Point(10, 10)
         Me.TabControl1.Name = "TabControl1"
         Me.TabControl1.Size = New System.Drawing.Size(260, 170)
+        Me.TabControl1.TabIndex = 0
         '
         'TabPage1
         '
@@ -68,6 +69,7 @@ Partial Class Form8
         Me.TabPage1.Controls.Add(Me.Label2)
         Me.TabPage1.Controls.Add(Me.TrackBar1)
         Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.TabIndex = 1
         Me.TabPage1.Text = "画像入力"
         '
         'TabPage2
@@ -80,6 +82,7 @@ Partial Class Form8
         Me.TabPage2.Controls.Add(Me.Label3)
         Me.TabPage2.Controls.Add(Me.TrackBar4)
         Me.TabPage2.Name = "TabPage2"
+        Me.TabPage2.TabIndex = 2
         Me.TabPage2.Text = "図形入力"
         '
         'Button1
@@ -87,6 +90,7 @@ Partial Class Form8
         Me.Button1.Location = New System.Drawing.Point(10, 10)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(100, 28)
+        Me.Button1.TabIndex = 3
         Me.Button1.Text = "画像を選択"
         '
         'Label1
@@ -94,6 +98,7 @@ Partial Class Form8
         Me.Label1.Location = New System.Drawing.Point(115, 16)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(130, 20)
+        Me.Label1.TabIndex = 4
         Me.Label1.Text = ""
         '
         'Label2
@@ -101,6 +106,7 @@ Partial Class Form8
         Me.Label2.Location = New System.Drawing.Point(10, 50)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(230, 18)
+        Me.Label2.TabIndex = 5
         Me.Label2.Text = "大きさ(%)"
         '
         'TrackBar1
@@ -108,6 +114,7 @@ Partial Class Form8
         Me.TrackBar1.Location = New System.Drawing.Point(10, 70)
         Me.TrackBar1.Name = "TrackBar1"
         Me.TrackBar1.Size = New System.Drawing.Size(230, 45)
+        Me.TrackBar1.TabIndex = 6
         Me.TrackBar1.Minimum = 40
         Me.TrackBar1.Maximum = 160
         Me.TrackBar1.Value = 100
@@ -118,6 +125,7 @@ Partial Class Form8
         Me.RadioButton1.Location = New System.Drawing.Point(10, 10)
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(60, 22)
+        Me.RadioButton1.TabIndex = 7
         Me.RadioButton1.Text = "円"
         Me.RadioButton1.Checked = True
         '
@@ -126,6 +134,7 @@ Partial Class Form8
         Me.RadioButton2.Location = New System.Drawing.Point(75, 10)
         Me.RadioButton2.Name = "RadioButton2"
         Me.RadioButton2.Size = New System.Drawing.Size(60, 22)
+        Me.RadioButton2.TabIndex = 8
         Me.RadioButton2.Text = "四角"
         '
         'RadioButton3
@@ -133,6 +142,7 @@ Partial Class Form8
         Me.RadioButton3.Location = New System.Drawing.Point(140, 10)
         Me.RadioButton3.Name = "RadioButton3"
         Me.RadioButton3.Size = New System.Drawing.Size(60, 22)
+        Me.RadioButton3.TabIndex = 9
         Me.RadioButton3.Text = "三角"
         '
         'Button2
@@ -140,6 +150,7 @@ Partial Class Form8
         Me.Button2.Location = New System.Drawing.Point(10, 38)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(60, 25)
+        Me.Button2.TabIndex = 10
         Me.Button2.Text = "色"
         '
         'Panel1
@@ -147,6 +158,7 @@ Partial Class Form8
         Me.Panel1.Location = New System.Drawing.Point(80, 38)
         Me.Panel1.Name = "Panel1"
         Me.Panel1.Size = New System.Drawing.Size(40, 25)
+        Me.Panel1.TabIndex = 11
         Me.Panel1.BackColor = System.Drawing.Color.Gray
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         '
@@ -155,6 +167,7 @@ Partial Class Form8
         Me.Label3.Location = New System.Drawing.Point(10, 70)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(230, 18)
+        Me.Label3.TabIndex = 12
         Me.Label3.Text = "大きさ(%)"
         '
         'TrackBar4
@@ -162,6 +175,7 @@ Partial Class Form8
         Me.TrackBar4.Location = New System.Drawing.Point(10, 90)
         Me.TrackBar4.Name = "TrackBar4"
         Me.TrackBar4.Size = New System.Drawing.Size(230, 45)
+        Me.TrackBar4.TabIndex = 13
         Me.TrackBar4.Minimum = 40
         Me.TrackBar4.Maximum = 160
         Me.TrackBar4.Value = 100
@@ -172,6 +186,7 @@ Partial Class Form8
         Me.RadioButton11.Location = New System.Drawing.Point(10, 190)
         Me.RadioButton11.Name = "RadioButton11"
         Me.RadioButton11.Size = New System.Drawing.Size(125, 22)
+        Me.RadioButton11.TabIndex = 14
         Me.RadioButton11.Text = "クリックで配置"
         Me.RadioButton11.Checked = True
         '
@@ -180,6 +195,7 @@ Partial Class Form8
         Me.RadioButton12.Location = New System.Drawing.Point(140, 190)
         Me.RadioButton12.Name = "RadioButton12"
         Me.RadioButton12.Size = New System.Drawing.Size(125, 22)
+        Me.RadioButton12.TabIndex = 15
         Me.RadioButton12.Text = "座標入力"
         '
         'Label4
@@ -187,6 +203,7 @@ Partial Class Form8
         Me.Label4.Location = New System.Drawing.Point(10, 222)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(40, 18)
+        Me.Label4.TabIndex = 16
         Me.Label4.Text = "X(mm)"
         '
         'TextBox2
@@ -194,6 +211,7 @@ Partial Class Form8
         Me.TextBox2.Location = New System.Drawing.Point(50, 219)
         Me.TextBox2.Name = "TextBox2"
         Me.TextBox2.Size = New System.Drawing.Size(60, 20)
+        Me.TextBox2.TabIndex = 17
         Me.TextBox2.Text = "0"
         '
         'Label5
@@ -201,6 +219,7 @@ Partial Class Form8
         Me.Label5.Location = New System.Drawing.Point(120, 222)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(40, 18)
+        Me.Label5.TabIndex = 18
         Me.Label5.Text = "Y(mm)"
         '
         'TextBox1
@@ -208,6 +227,7 @@ Partial Class Form8
         Me.TextBox1.Location = New System.Drawing.Point(160, 219)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(60, 20)
+        Me.TextBox1.TabIndex = 19
         Me.TextBox1.Text = "0"
         '
         'Button3
@@ -215,6 +235,7 @@ Partial Class Form8
         Me.Button3.Location = New System.Drawing.Point(10, 250)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(120, 28)
+        Me.Button3.TabIndex = 20
         Me.Button3.Text = "登録"
         '
         'Button4
@@ -222,6 +243,7 @@ Partial Class Form8
         Me.Button4.Location = New System.Drawing.Point(150, 250)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(120, 28)
+        Me.Button4.TabIndex = 21
         Me.Button4.Text = "閉じる"
         '
         'Form8

@@ -45,6 +45,7 @@ Partial Class Form9
         Me.Label6.Location = New System.Drawing.Point(10, 12)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(60, 20)
+        Me.Label6.TabIndex = 0
         Me.Label6.Text = "ストーン"
         '
         'ComboBox1
@@ -52,6 +53,7 @@ Partial Class Form9
         Me.ComboBox1.Location = New System.Drawing.Point(75, 9)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(100, 20)
+        Me.ComboBox1.TabIndex = 1
         Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         '
         'RadioButton1
@@ -59,6 +61,7 @@ Partial Class Form9
         Me.RadioButton1.Location = New System.Drawing.Point(10, 40)
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(80, 22)
+        Me.RadioButton1.TabIndex = 2
         Me.RadioButton1.Text = "同心円"
         '
         'RadioButton2
@@ -66,6 +69,7 @@ Partial Class Form9
         Me.RadioButton2.Location = New System.Drawing.Point(95, 40)
         Me.RadioButton2.Name = "RadioButton2"
         Me.RadioButton2.Size = New System.Drawing.Size(80, 22)
+        Me.RadioButton2.TabIndex = 3
         Me.RadioButton2.Text = "四角"
         '
         'RadioButton3
@@ -73,6 +77,7 @@ Partial Class Form9
         Me.RadioButton3.Location = New System.Drawing.Point(10, 65)
         Me.RadioButton3.Name = "RadioButton3"
         Me.RadioButton3.Size = New System.Drawing.Size(80, 22)
+        Me.RadioButton3.TabIndex = 4
         Me.RadioButton3.Text = "円"
         '
         'RadioButton4
@@ -80,6 +85,7 @@ Partial Class Form9
         Me.RadioButton4.Location = New System.Drawing.Point(95, 65)
         Me.RadioButton4.Name = "RadioButton4"
         Me.RadioButton4.Size = New System.Drawing.Size(80, 22)
+        Me.RadioButton4.TabIndex = 5
         Me.RadioButton4.Text = "四角枠"
         '
         'RadioButton5
@@ -87,6 +93,7 @@ Partial Class Form9
         Me.RadioButton5.Location = New System.Drawing.Point(10, 90)
         Me.RadioButton5.Name = "RadioButton5"
         Me.RadioButton5.Size = New System.Drawing.Size(80, 22)
+        Me.RadioButton5.TabIndex = 6
         Me.RadioButton5.Text = "直線"
         '
         'RadioButton6
@@ -94,6 +101,7 @@ Partial Class Form9
         Me.RadioButton6.Location = New System.Drawing.Point(95, 90)
         Me.RadioButton6.Name = "RadioButton6"
         Me.RadioButton6.Size = New System.Drawing.Size(80, 22)
+        Me.RadioButton6.TabIndex = 7
         Me.RadioButton6.Text = "手描き"
         '
         'RadioButton7
@@ -101,6 +109,7 @@ Partial Class Form9
         Me.RadioButton7.Location = New System.Drawing.Point(10, 115)
         Me.RadioButton7.Name = "RadioButton7"
         Me.RadioButton7.Size = New System.Drawing.Size(80, 22)
+        Me.RadioButton7.TabIndex = 8
         Me.RadioButton7.Text = "俵"
         '
         'CheckBox4
@@ -108,6 +117,7 @@ Partial Class Form9
         Me.CheckBox4.Location = New System.Drawing.Point(10, 142)
         Me.CheckBox4.Name = "CheckBox4"
         Me.CheckBox4.Size = New System.Drawing.Size(165, 22)
+        Me.CheckBox4.TabIndex = 9
         Me.CheckBox4.Text = "ロング十字"
         '
         'Label3
@@ -115,6 +125,7 @@ Partial Class Form9
         Me.Label3.Location = New System.Drawing.Point(10, 170)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(45, 18)
+        Me.Label3.TabIndex = 10
         Me.Label3.Text = "X(mm)"
         '
         'Label1
@@ -122,6 +133,7 @@ Partial Class Form9
         Me.Label1.Location = New System.Drawing.Point(55, 170)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(50, 18)
+        Me.Label1.TabIndex = 11
         Me.Label1.Text = "0"
         '
         'Label4
@@ -129,6 +141,7 @@ Partial Class Form9
         Me.Label4.Location = New System.Drawing.Point(105, 170)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(45, 18)
+        Me.Label4.TabIndex = 12
         Me.Label4.Text = "Y(mm)"
         '
         'Label2
@@ -136,6 +149,7 @@ Partial Class Form9
         Me.Label2.Location = New System.Drawing.Point(150, 170)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(40, 18)
+        Me.Label2.TabIndex = 13
         Me.Label2.Text = "0"
         '
         'Label5
@@ -143,6 +157,7 @@ Partial Class Form9
         Me.Label5.Location = New System.Drawing.Point(10, 195)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(30, 20)
+        Me.Label5.TabIndex = 14
         Me.Label5.Text = ""
         Me.Label5.ForeColor = System.Drawing.Color.Red
         '
@@ -151,6 +166,7 @@ Partial Class Form9
         Me.Button1.Location = New System.Drawing.Point(95, 192)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(80, 28)
+        Me.Button1.TabIndex = 15
         Me.Button1.Text = "戻す"
         '
         'Form9
