@@ -21,10 +21,6 @@ Public Class Form4
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Starting from one empty column means the ReDim Preserve calls in s_Fileopen rebuild the
-        ' array for the new file only.
-        Form1.sinDatas = New Single(5, 0) {}
-        Form1.dataSaveFlug = False
         Call s_Fileopen()
         Call Form1.s_ZenStoneSample()
 
@@ -52,7 +48,6 @@ Public Class Form4
             Dim i As Integer = 0
             Dim svskD As Integer = 0
             Dim toba As String = ""
-            Form1.ZuColorDB = New String(6, 0) {}
             ' The files are read as Shift_JIS, so Japanese values such as "整列埋め" compare equal to
             ' the literals below.
             sr = New StreamReader(openfselection, Encoding.GetEncoding("shift_jis"))
@@ -68,10 +63,15 @@ Public Class Form4
                         If Not point(5) = "BVSD2" Then
                             MessageBox.Show("適合してないファイルです。")
                             ' Jumping to skipLoad skips the display calls, but the reader is still
-                            ' closed and this dialog still closes. ZuColorDB has already been
-                            ' reset at this point.
+                            ' closed and this dialog still closes. The design on the board is
+                            ' kept, because the arrays are reset only below.
                             GoTo skipLoad
                         End If
+                        ' Starting from one empty column means the ReDim Preserve calls below
+                        ' rebuild the arrays for the new file only.
+                        Form1.sinDatas = New Single(5, 0) {}
+                        Form1.dataSaveFlug = False
+                        Form1.ZuColorDB = New String(6, 0) {}
                         .pictureBwidth = point(0)
                         .pictureBhight = point(1)
                         .stoneType = point(2)

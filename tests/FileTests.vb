@@ -38,6 +38,19 @@ Public Class FileTests
                   Assert.Equal("44", f1.Label7.Text)
                   Assert.Equal("Sample_1.txt", f1.openfilename)
                   Assert.Equal({"円", "21", "21", "100"}, {f1.ZuColorDB(0, 1), f1.ZuColorDB(1, 1), f1.ZuColorDB(6, 1), f1.ZuColorDB(2, 1)})
+
+                  File.WriteAllText(Path.Combine("stone", "bad.txt"), "1,2,3,4,5,X")
+                  Dim ishi = f1.sinDatas.GetUpperBound(1)
+                  f1.dataSaveFlug = True
+                  f4 = New Form4 With {.Owner = f1}
+                  f4.Show()
+                  f4.Button1.PerformClick()
+                  f4.ListView1.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = "bad.txt").Selected = True
+                  f4.Button1.PerformClick()
+                  Assert.Equal({"ファイルを選択してからボタンを押してください", "適合してないファイルです。"}, Mieta.Skip(Mieta.Count - 2))
+                  Assert.Equal(ishi, f1.sinDatas.GetUpperBound(1))
+                  Assert.Equal("円", f1.ZuColorDB(0, 1))
+                  Assert.True(f1.dataSaveFlug)
               End Sub)
     End Sub
 End Class
