@@ -27,6 +27,12 @@ Public Class Form2
             End If
             File.Copy(fileName, Form1.mPath & "\stonecolor.txt", True)
             Form1.s_ColorDataIn()
+            '今の色の ID の行を選び直します。新しい表にその ID がない時は先頭の行を選びます
+            Dim gyouNo As Integer = 0
+            For i As Integer = Form1.ListView1.Items.Count - 1 To 0 Step -1
+                If Val(Form1.ListView1.Items(i).SubItems(2).Text) = Form1.mystoneColor Then gyouNo = i
+            Next
+            Form1.ListView1.Items(gyouNo).Selected = True
             Form1.s_ZenStoneSample()
             Form1.s_stonehyoji()
             MessageBox.Show("色データをインポートしました")

@@ -46,13 +46,23 @@ Public Class MemberTests
 
                   Dim yoi = "1,レッド,赤,1,255,0,0," & vbCrLf & "2,ブルー,青,2,0,0,255,濃い" & vbCrLf & "3,グリーン,緑,7,0,255,0," & vbCrLf
                   File.WriteAllText("good.txt", yoi, sjis)
+                  f1.ListView1.Items(6).Selected = True
+                  Assert.Equal(7S, f1.mystoneColor)
                   Ans(DialogResult.OK)
                   f2.s_Iroimport("good.txt")
+                  Assert.Equal({"緑", "7"}, {f1.Label1.Text, f1.mystoneColor.ToString()})
+                  Dim mihon = CType(f1.PictureBox2.Image, Bitmap).GetPixel(f1.PictureBox2.Width \ 2, f1.PictureBox2.Height \ 2)
+                  Assert.True(mihon.G > mihon.R + 100 AndAlso mihon.G > mihon.B + 100, mihon.ToString())
                   Assert.Equal(yoi, File.ReadAllText("stonecolor.txt", sjis))
                   Assert.Equal({"赤", "青", "緑"}, f1.ListView1.Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(1).Text).ToArray())
                   Assert.Equal(New Size(60, 20), f1.PictureBox3.Image.Size)
                   Dim midori = CType(f1.PictureBox3.Image, Bitmap).GetPixel(50, 10)
                   Assert.True(midori.G > midori.R + 100 AndAlso midori.G > midori.B + 100, midori.ToString())
+
+                  File.WriteAllText("nashi.txt", yoi.Replace(",7,", ",8,"), sjis)
+                  Ans(DialogResult.OK)
+                  f2.s_Iroimport("nashi.txt")
+                  Assert.Equal({"赤", "1"}, {f1.Label1.Text, f1.mystoneColor.ToString()})
               End Sub)
     End Sub
 End Class
