@@ -183,6 +183,9 @@ Partial Public Class Form1
         Dim en1X As Single = myxp - enStartPointX
         Dim en1Y As Single = myyp - enStartPointY
         Dim langth As Single = Math.Sqrt((en1X ^ 2) + (en1Y ^ 2))
+        ' A zero length would divide by 0 below; 1 leaves the direction at 0, so one stone goes
+        ' at the start point, as in the preview.
+        If langth = 0 Then langth = 1
         ' Assigning to Integer rounds rather than truncates, so the last stone can land up to half
         ' a pitch past the end point. 50 px at pitch 12 and zoom 1 gives 4.17 → 4, with stones at
         ' 0, 12, 24, 36 and 48.

@@ -20,6 +20,7 @@ Public Class FreeTests
 
     <Theory>
     <InlineData("RadioButton5", 64, 0, 5, 200, 264, 200, 200)>
+    <InlineData("RadioButton5", 0, 0, 1, 200, 200, 200, 200)>
     <InlineData("RadioButton2", 48, 32, 12, 200, 248, 200, 232)>
     <InlineData("RadioButton4", 48, 32, 10, 200, 248, 200, 232)>
     <InlineData("RadioButton7", 64, 28, 14, 200, 264, 200, 227.7)>
