@@ -42,7 +42,8 @@ Public Class Form3
                 MessageBox.Show("幅と高さを数字で入力してください")
                 Exit Sub
             End If
-            If CSng(TextBox1.Text) < mm OrElse CSng(TextBox2.Text) < mm Then
+            'Form1 は幅と高さを整数(mm)で持つので、丸めた値で比べます
+            If CShort(TextBox1.Text) < mm OrElse CShort(TextBox2.Text) < mm Then
                 MessageBox.Show("幅と高さはストーン1個(" & mm & "mm)以上にしてください")
                 Exit Sub
             End If

@@ -36,8 +36,8 @@ Public Class NewDesignTests
     Public Sub NewDesign_RefusesABadSize()
         RunUI(Sub()
                   Dim f1 = Hajime()
-                  For Each w In {"", "abc", "3"}
-                      Dim f3 = Shinki(f1, w, "30", "SS16", "整列埋め")
+                  For Each w In {"", "abc", "2.3"}
+                      Dim f3 = Shinki(f1, w, "30", "SS7", "整列埋め")
                       Assert.True(f3.Visible)
                       f3.Close()
                   Next
