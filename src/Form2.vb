@@ -29,8 +29,11 @@ Public Class Form2
             Form1.s_ColorDataIn()
             '今の色の ID の行を選び直します。新しい表にその ID がない時は先頭の行を選びます
             Dim gyouNo As Integer = 0
-            For i As Integer = Form1.ListView1.Items.Count - 1 To 0 Step -1
-                If Val(Form1.ListView1.Items(i).SubItems(2).Text) = Form1.mystoneColor Then gyouNo = i
+            For i As Integer = 0 To Form1.ListView1.Items.Count - 1
+                If Val(Form1.ListView1.Items(i).SubItems(2).Text) = Form1.mystoneColor Then
+                    gyouNo = i
+                    Exit For
+                End If
             Next
             Form1.ListView1.Items(gyouNo).Selected = True
             Form1.s_ZenStoneSample()
