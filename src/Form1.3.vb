@@ -162,15 +162,15 @@ Partial Public Class Form1
                         ZuColorDB(4, ZuIndex) = textkuw(4)
                         ZuColorDB(5, ZuIndex) = textkuw(5)
                     Else
-                        ' i counts every line, including the two header lines and any ZU lines.
-                        ' The first stone line after the headers therefore lands in column 1.
-                        ReDim Preserve sinDatas(5, i - 1)
-                        sinDatas(0, i - 1) = Single.Parse(textkuw(0))
-                        sinDatas(1, i - 1) = Single.Parse(textkuw(1))
-                        sinDatas(2, i - 1) = Single.Parse(textkuw(2))
-                        sinDatas(3, i - 1) = Single.Parse(textkuw(3))
-                        sinDatas(4, i - 1) = Single.Parse(textkuw(4))
-                        sinDatas(5, i - 1) = Single.Parse(textkuw(5))
+                        ' i counts every line, including the two header lines and any ZU lines, so
+                        ' the ZU lines read so far are taken off. The first stone line lands in column 1.
+                        ReDim Preserve sinDatas(5, i - 1 - ZuIndex)
+                        sinDatas(0, i - 1 - ZuIndex) = Single.Parse(textkuw(0))
+                        sinDatas(1, i - 1 - ZuIndex) = Single.Parse(textkuw(1))
+                        sinDatas(2, i - 1 - ZuIndex) = Single.Parse(textkuw(2))
+                        sinDatas(3, i - 1 - ZuIndex) = Single.Parse(textkuw(3))
+                        sinDatas(4, i - 1 - ZuIndex) = Single.Parse(textkuw(4))
+                        sinDatas(5, i - 1 - ZuIndex) = Single.Parse(textkuw(5))
                     End If
                 End If
 

@@ -154,13 +154,13 @@ Public Class Form4
                             .ZuColorDB(5, svskD) = point(5)
 
                         Else
-                            ReDim Preserve .sinDatas(5, i - 1)
-                            .sinDatas(0, i - 1) = point(0)
-                            .sinDatas(1, i - 1) = point(1)
-                            .sinDatas(2, i - 1) = point(2)
-                            .sinDatas(3, i - 1) = point(3)
-                            .sinDatas(4, i - 1) = point(4)
-                            .sinDatas(5, i - 1) = point(5)
+                            ReDim Preserve .sinDatas(5, i - 1 - svskD)
+                            .sinDatas(0, i - 1 - svskD) = point(0)
+                            .sinDatas(1, i - 1 - svskD) = point(1)
+                            .sinDatas(2, i - 1 - svskD) = point(2)
+                            .sinDatas(3, i - 1 - svskD) = point(3)
+                            .sinDatas(4, i - 1 - svskD) = point(4)
+                            .sinDatas(5, i - 1 - svskD) = point(5)
                         End If
                     End If
                 End With

@@ -39,6 +39,18 @@ Public Class FileTests
                   Assert.Equal("Sample_1.txt", f1.openfilename)
                   Assert.Equal({"円", "21", "21", "100"}, {f1.ZuColorDB(0, 1), f1.ZuColorDB(1, 1), f1.ZuColorDB(6, 1), f1.ZuColorDB(2, 1)})
 
+                  ' A ZU line before the stone lines leaves no empty column among the stones.
+                  Dim sjis = Text.Encoding.GetEncoding("shift_jis")
+                  Dim gyou = File.ReadAllLines(Path.Combine("stone", "Sample_1.txt"), sjis)
+                  File.WriteAllLines(Path.Combine("stone", "zu.txt"), gyou.Take(2).Append(gyou.Last()).Concat(gyou.Skip(2).Take(44)), sjis)
+                  f4 = New Form4 With {.Owner = f1}
+                  f4.Show()
+                  f4.ListView1.Items.Cast(Of ListViewItem)().First(Function(r) r.Text = "zu.txt").Selected = True
+                  f4.Button1.PerformClick()
+                  Assert.Equal(44, f1.sinDatas.GetUpperBound(1))
+                  Assert.Equal({4.0F, 4.0F, 1.0F}, {f1.sinDatas(0, 1), f1.sinDatas(1, 1), f1.sinDatas(5, 1)})
+                  Assert.Equal("円", f1.ZuColorDB(0, 1))
+
                   File.WriteAllText(Path.Combine("stone", "bad.txt"), "1,2,3,4,5,X")
                   Dim ishi = f1.sinDatas.GetUpperBound(1)
                   f1.dataSaveFlug = True
