@@ -61,7 +61,7 @@ Partial Public Class Form1
             strAry = My.Resources.SampleTextFile1
             openfilename = "Sample_1.txt"
 
-            strAryline = strAry.Split(vbCrLf)
+            strAryline = strAry.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
 
             For j = LBound(strAryline) To UBound(strAryline)
 
