@@ -407,10 +407,12 @@ Partial Public Class Form1
                             Dim sinsize, sinMM As Int32
                             sinsize = sinDatas(4, cnt)  '同じ色を捜索
                             sinMM = sinDatas(2, cnt)
+                            ' Only live stones and the clicked one count: a stone deleted earlier may
+                            ' lie in a slot that another stone has taken since.
                             For cnt2 As Int32 = 1 To sinDatas.GetUpperBound(1)
-                                If sinsize = sinDatas(4, cnt2) AndAlso sinMM = sinDatas(2, cnt2) Then
+                                If sinsize = sinDatas(4, cnt2) AndAlso sinMM = sinDatas(2, cnt2) AndAlso (sinDatas(5, cnt2) = 1 OrElse cnt2 = cnt) Then
                                     sinDatas(5, cnt2) = 0
-                                    Label7.Text = Int(Label7.Text) - 1
+                                    If cnt2 <> cnt Then Label7.Text = Int(Label7.Text) - 1
                                     ' Frees the grid slot whose top-left lies within half a slot
                                     ' of this stone's top-left, so s_stoneichi can fill it again.
                                     ' Only the first such slot is cleared.
@@ -426,6 +428,7 @@ Partial Public Class Form1
 
                                 End If
                             Next
+                            dataSaveFlug = True
                             Beep()
                         Else
                             sinDatas(5, cnt) = 0

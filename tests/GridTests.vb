@@ -103,4 +103,29 @@ Public Class GridTests
                   Assert.True(c.R > c.G + 60, c.ToString())
               End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Henshu_DeletesEveryLiveStoneOfTheClickedColour()
+        RunUI(Sub()
+                  Dim f1 = Hajime()
+                  f1.Button11.PerformClick()
+                  f1.CheckBox10.Checked = True
+                  f1.RadioButton7.Checked = True
+                  Kurikku(f1, 12, 12)
+                  ' A blue stone takes the slot of the deleted red one.
+                  f1.CheckBox10.Checked = False
+                  f1.ListView1.Items(12).Selected = True
+                  f1.s_stoneichi(12, 12)
+                  f1.dataSaveFlug = False
+
+                  f1.CheckBox10.Checked = True
+                  f1.CheckBox4.Checked = True
+                  Ans(DialogResult.OK)
+                  Kurikku(f1, 28, 12)
+                  Assert.Equal("同色の全ストーンを削除しますがよろしいですか？", Mieta.Last())
+                  Assert.Equal("9", f1.Label7.Text)
+                  Assert.True(f1.dataSaveFlug)
+                  Assert.Equal(1.0F, f1.sinKariDB(3, 1))
+              End Sub)
+    End Sub
 End Class
