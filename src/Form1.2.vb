@@ -241,8 +241,8 @@ passwordNG2:
     ''' stoneColorDB.
     ''' </summary>
     Sub s_ColorDataIn()
+        Dim objSr As StreamReader = Nothing
         Try
-            Dim objSr As StreamReader = Nothing
             objSr = New StreamReader(mPath & "\stonecolor.txt", System.Text.Encoding.GetEncoding("shift_jis"))
             Dim i As Integer = 0
             Dim wstone() As String
@@ -269,6 +269,7 @@ passwordNG2:
                 objSr.Dispose()
             End If
         Catch ex As Exception
+            If objSr IsNot Nothing Then objSr.Close()
             MessageBox.Show("stonecolor.txtをインポートしてください")
         End Try
     End Sub

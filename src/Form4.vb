@@ -26,6 +26,7 @@ Public Class Form4
 
     End Sub
     Public Sub s_Fileopen()
+        Dim sr As StreamReader = Nothing
         Try
             Dim fileindex As String = ""
 
@@ -44,7 +45,6 @@ Public Class Form4
             ' If several rows could be selected, the comma-joined string would make it throw.
             Dim openfselection As String = ListView1.Items(Short.Parse(fileindex)).SubItems(1).Text
 
-            Dim sr As StreamReader = Nothing
             Dim i As Integer = 0
             Dim svskD As Integer = 0
             Dim toba As String = ""
@@ -181,6 +181,7 @@ skipLoad:
 
             Me.Close()
         Catch ex As Exception
+            If Not sr Is Nothing Then sr.Close()
             MessageBox.Show(ex.Message & "・適用不可のファイルを開いています")
         End Try
     End Sub
@@ -229,6 +230,7 @@ skipLoad:
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        Dim sr As StreamReader = Nothing
         Try
             OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop '指定
             OpenFileDialog1.Filter = "テキストファイル(*.txt)|*.txt"
@@ -240,7 +242,6 @@ skipLoad:
             Dim filename As String = ""
             If dlgre = Windows.Forms.DialogResult.OK Then
                 Dim filematu As String = OpenFileDialog1.FileName
-                Dim sr As StreamReader = Nothing
                 sr = New StreamReader(filematu, Encoding.GetEncoding("shift_jis"))
                 ' Only the first line is checked. An empty file makes sk Nothing, and Split then
                 ' throws into the Catch.
@@ -282,6 +283,7 @@ skipLoad:
             Next
 
         Catch ex As Exception
+            If Not sr Is Nothing Then sr.Close()
             MessageBox.Show(ex.Message & "ファイルが適合してません。ファイルを確認ください。")
         End Try
     End Sub
@@ -299,6 +301,7 @@ skipLoad:
             Exit Sub
         End If
 
+        Dim sr As StreamReader = Nothing
         Try
             SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop '指定
             SaveFileDialog1.Filter = "テキストファイル(*.txt)|*.txt"
@@ -309,7 +312,6 @@ skipLoad:
             Dim filename As String = ""
             If getindex = Windows.Forms.DialogResult.OK Then
                 Dim filematu As String = SaveFileDialog1.FileName
-                Dim sr As StreamReader = Nothing
                 ' The stored file's header is checked before it is copied out, so only "BVSD2"
                 ' files are exported.
                 sr = New StreamReader(ListView1.Items(Short.Parse(fileindex)).SubItems(1).Text, Encoding.GetEncoding("shift_jis"))
@@ -333,6 +335,7 @@ skipLoad:
 
             End If
         Catch ex As Exception
+            If Not sr Is Nothing Then sr.Close()
             MessageBox.Show(ex.Message & "ファイルが適合してません。ファイルを確認ください。")
         End Try
     End Sub
