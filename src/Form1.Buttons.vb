@@ -74,8 +74,8 @@ Partial Public Class Form1
                     pictureBwidth = Convert.ToInt16(textkuw(0))
                     pictureBhight = Convert.ToInt32(textkuw(1))
                     stoneType = textkuw(2)
-                    'seTstoneType
-                    seTstoneType = textkuw(2)
+                    'setStoneType
+                    setStoneType = textkuw(2)
                     Form3.s_stoneSizeset(stoneType)
 
                     stoneTumi = textkuw(3)
@@ -366,7 +366,7 @@ njsf:
             freeFlug = "0"
             Me.Button15.Text = "開始"
             Me.Button15.BackColor = Color.Cornsilk
-            Form3.s_stoneSizeset(seTstoneType)
+            Form3.s_stoneSizeset(setStoneType)
             Form9.Close()
             enModoshisuu = 0
             enModoshiData = Nothing
@@ -520,7 +520,7 @@ njsf:
         End If
 
         'マウス座標を取得
-        Dim sur As Integer = If(maeIchiX <> mouseIchiX Or maeichiY <> mouseIchiY, 1, 0)
+        Dim sur As Integer = If(maeIchiX <> mouseIchiX Or maeIchiY <> mouseIchiY, 1, 0)
         ' A redraw happens only when the mouse has moved and more than 2 ticks have passed, so at
         ' most about every 300 ms.
         If sur And TimeCount > 2 Then
@@ -530,7 +530,7 @@ njsf:
             TimeCount = 0
 
             maeIchiX = mouseIchiX
-            maeichiY = mouseIchiY
+            maeIchiY = mouseIchiY
 
             If ZukeikaigaFlug = True Then
                 s_shiftIshi(mouseIchiX, mouseIchiY)

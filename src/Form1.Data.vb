@@ -141,7 +141,7 @@ loopX:
             ' The default colour file is written from the resource only when no file exists, so an
             ' existing file is never overwritten.
             If File.Exists(mPath & "\stonecolor.txt") = False Then
-                s_sTonecolor()
+                s_Stonecolor()
             End If
             ToolStripStatusLabel1.Text = "StoneSize：" & stoneTypemm
             Label3.Text = CInt(pictureBhight) & "×" & CInt(pictureBwidth)
@@ -274,7 +274,7 @@ passwordNG2:
         End Try
     End Sub
 
-    Private Sub s_sTonecolor()
+    Private Sub s_Stonecolor()
         Try
             Dim mystring As String
             Dim objSw As StreamWriter = Nothing
@@ -434,7 +434,7 @@ PassSinryou:
             Dim objSw As StreamWriter = Nothing
             Dim myString As String = ""
             objSw = New StreamWriter(mPath & "\stone\" & openfilename, False, System.Text.Encoding.GetEncoding("shift_jis"))
-            myString = pictureBwidth & "," & pictureBhight & "," & seTstoneType & "," & stoneTumi & "," & offsetX * dodHenkann & "/" & offsetY * dodHenkann & ",BVSD2" & vbCrLf
+            myString = pictureBwidth & "," & pictureBhight & "," & setStoneType & "," & stoneTumi & "," & offsetX * dodHenkann & "/" & offsetY * dodHenkann & ",BVSD2" & vbCrLf
             myString = myString & backrgbR & "," & backrgbG & "," & backrgbB & "," & tumisuuTate & "," & tumisuuYoko & "," & freeFlug & vbCrLf
             ' Only rows whose flag in row 5 equals 1 are written. Column 0 is skipped.
             For i As Short = 1 To sinDatas.GetUpperBound(1)
@@ -494,7 +494,7 @@ PassSinryou:
             Dim myString As String = ""
             objSw = New StreamWriter(openfilename, False, System.Text.Encoding.GetEncoding("shift_jis"))
             ' Keep this layout identical to the one in s_datahozon.
-            myString = pictureBwidth & "," & pictureBhight & "," & seTstoneType & "," & stoneTumi & "," & offsetX * dodHenkann & "/" & offsetY * dodHenkann & ",BVSD2" & vbCrLf
+            myString = pictureBwidth & "," & pictureBhight & "," & setStoneType & "," & stoneTumi & "," & offsetX * dodHenkann & "/" & offsetY * dodHenkann & ",BVSD2" & vbCrLf
             myString = myString & backrgbR & "," & backrgbG & "," & backrgbB & "," & tumisuuTate & "," & tumisuuYoko & "," & freeFlug & vbCrLf
             For i As Short = 1 To sinDatas.GetUpperBound(1)
                 If sinDatas(5, i) = 1 Then

@@ -739,7 +739,7 @@ Partial Class Form1
     Public backrgbR, backrgbG, backrgbB As Integer
     Public openfilename As String
     'デザインのストーン種類
-    Public seTstoneType As String
+    Public setStoneType As String
     'ストーン色データ（8 x n）、下絵データ（7 x n、0列は未使用）
     Public stoneColorDB(,) As String
     Public ZuColorDB(,) As String
@@ -747,7 +747,7 @@ Partial Class Form1
     Public kariEnhyoji As Boolean
     Public modeFlug As Boolean
     Public PB3mouseIchiX As Single
-    Public maeIchiX, maeichiY As Single
+    Public maeIchiX, maeIchiY As Single
     Public TimeCount As Integer
 
     Public Sub New()
@@ -763,7 +763,7 @@ Partial Class Form1
         pictureBwidth = 100
         pictureBhight = 100
         stoneType = "SS10"
-        seTstoneType = stoneType
+        setStoneType = stoneType
         stoneTumi = "整列埋め"
         Form3.s_stoneSizeset(stoneType, Me)
         kobetuHeigh = stoneMM

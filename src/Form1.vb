@@ -87,37 +87,37 @@ Partial Public Class Form1
         Dim myPen As Pen
         myPen = New Pen(Color.FromArgb(mystoneColorArray(0), mystoneColorArray(1), mystoneColorArray(2)), 1)
 
-        Dim sizeMM As Single
+        Dim sizePx As Single
         ' Stone diameter in screen pixels. For example, stoneMM 2 at GazouKakudai 1.5 gives
         ' 2/0.25·1.5 = 12 px.
-        sizeMM = stoneMM / dodHenkann * GazouKakudai
+        sizePx = stoneMM / dodHenkann * GazouKakudai
 
         If Form9.CheckBox4.Checked = True Then
             g.DrawLine(myPen, 0, myyp, sizeyoko * GazouKakudai, myyp)
             g.DrawLine(myPen, myxp, 0, myxp, sizetate * GazouKakudai)
         Else
             ' Short crosshair reaching one and a half diameters to each side of the pointer.
-            g.DrawLine(myPen, myxp - sizeMM / 2 * 3, myyp, myxp + sizeMM / 2 * 3, myyp)
-            g.DrawLine(myPen, myxp, myyp - sizeMM / 2 * 3, myxp, myyp + sizeMM / 2 * 3)
+            g.DrawLine(myPen, myxp - sizePx / 2 * 3, myyp, myxp + sizePx / 2 * 3, myyp)
+            g.DrawLine(myPen, myxp, myyp - sizePx / 2 * 3, myxp, myyp + sizePx / 2 * 3)
         End If
 
         'エンドレス描画部----------------------------------------------------------
         If enStartFlug = True Then
             Dim SB_Color As SolidBrush
             SB_Color = New SolidBrush(Color.FromArgb(255, 0, 0))
-            g.FillEllipse(SB_Color, enStartPointX - sizeMM / 2, enStartPointY - sizeMM / 2, sizeMM, sizeMM)
+            g.FillEllipse(SB_Color, enStartPointX - sizePx / 2, enStartPointY - sizePx / 2, sizePx, sizePx)
             Form9.Label5.Text = "●"
-            Dim tateSign, yokoSign As SByte
+            Dim yokoSign, tateSign As SByte
             Dim bairitu As Single
-            tateSign = 1
             yokoSign = 1
-            ' tateSign follows the horizontal direction of the drag and yokoSign the vertical one,
+            tateSign = 1
+            ' yokoSign follows the horizontal direction of the drag and tateSign the vertical one,
             ' so fills grow from the start point toward the pointer in any quadrant.
             If (myxp - enStartPointX) < 0 Then
-                tateSign = -1
+                yokoSign = -1
             End If
             If (myyp - enStartPointY) < 0 Then
-                yokoSign = -1
+                tateSign = -1
             End If
             Dim enStoneSuu As Integer
 
@@ -161,34 +161,34 @@ Partial Public Class Form1
                         ' Screen y grows downward, so subtracting the sine runs the ring
                         ' anticlockwise on screen.
                         myY = enStartPointY - R * Math.Sin(jikugenzaR * cnt / R)
-                        g.DrawEllipse(myPen, myX - sizeMM / 2, myY - sizeMM / 2, sizeMM, sizeMM)
+                        g.DrawEllipse(myPen, myX - sizePx / 2, myY - sizePx / 2, sizePx, sizePx)
                     Next
                 Next
             ElseIf Form9.RadioButton2.Checked = True Then
 
                 'Y軸範囲          X軸範囲          X長さ                Y長さ
-                For cntY As Double = 0 To Math.Floor(Math.Abs(myyp - enStartPointY) / sizeMM)
-                    For cntX As Double = 0 To Math.Floor(Math.Abs(myxp - enStartPointX) / sizeMM)
+                For cntY As Double = 0 To Math.Floor(Math.Abs(myyp - enStartPointY) / sizePx)
+                    For cntX As Double = 0 To Math.Floor(Math.Abs(myxp - enStartPointX) / sizePx)
                         Dim piX, piY As Integer
-                        piX = enStartPointX + sizeMM * cntX * tateSign - sizeMM / 2
-                        piY = enStartPointY + sizeMM * cntY * yokoSign - sizeMM / 2
-                        g.DrawEllipse(myPen, piX, piY, sizeMM, sizeMM)
+                        piX = enStartPointX + sizePx * cntX * yokoSign - sizePx / 2
+                        piY = enStartPointY + sizePx * cntY * tateSign - sizePx / 2
+                        g.DrawEllipse(myPen, piX, piY, sizePx, sizePx)
                     Next
                 Next
             ElseIf Form9.RadioButton4.Checked = True Then
 
                 'Y軸範囲          X軸範囲          X長さ                Y長さ
-                For cntY As Double = 0 To Math.Floor(Math.Abs(myyp - enStartPointY) / sizeMM)
-                    For cntX As Double = 0 To Math.Floor(Math.Abs(myxp - enStartPointX) / sizeMM)
+                For cntY As Double = 0 To Math.Floor(Math.Abs(myyp - enStartPointY) / sizePx)
+                    For cntX As Double = 0 To Math.Floor(Math.Abs(myxp - enStartPointX) / sizePx)
                         ' True only on the first or last row or column, so only the rectangle's
                         ' outline is drawn.
                         If Not (cntY <> 0 And cntX <> 0) Or _
-                        Not (cntY <> Math.Floor(Math.Abs(myyp - enStartPointY) / sizeMM) And _
-                         cntX <> Math.Floor(Math.Abs(myxp - enStartPointX) / sizeMM)) Then
+                        Not (cntY <> Math.Floor(Math.Abs(myyp - enStartPointY) / sizePx) And _
+                         cntX <> Math.Floor(Math.Abs(myxp - enStartPointX) / sizePx)) Then
                             Dim piX, piY As Integer
-                            piX = enStartPointX + sizeMM * cntX * tateSign - sizeMM / 2
-                            piY = enStartPointY + sizeMM * cntY * yokoSign - sizeMM / 2
-                            g.DrawEllipse(myPen, piX, piY, sizeMM, sizeMM)
+                            piX = enStartPointX + sizePx * cntX * yokoSign - sizePx / 2
+                            piY = enStartPointY + sizePx * cntY * tateSign - sizePx / 2
+                            g.DrawEllipse(myPen, piX, piY, sizePx, sizePx)
                         End If
                     Next
                 Next
@@ -203,7 +203,7 @@ Partial Public Class Form1
                 Dim onen As Integer
                 ' Assigning to Integer rounds, so the line ends within half a stone of the
                 ' pointer. Stones are one diameter apart along the unit vector.
-                onen = p / sizeMM
+                onen = p / sizePx
                 Dim unitX, unitY As Single
                 ' A zero length leaves the unit vector at 0, which avoids dividing by p. A single
                 ' stone is then drawn at the start.
@@ -219,10 +219,10 @@ Partial Public Class Form1
                 For cnt As Integer = 0 To onen
                     Dim piX, piY As Integer
 
-                    piX = enStartPointX + unitX * sizeMM * cnt - sizeMM / 2
-                    piY = enStartPointY + unitY * sizeMM * cnt - sizeMM / 2
+                    piX = enStartPointX + unitX * sizePx * cnt - sizePx / 2
+                    piY = enStartPointY + unitY * sizePx * cnt - sizePx / 2
 
-                    g.DrawEllipse(myPen, piX, piY, sizeMM, sizeMM)
+                    g.DrawEllipse(myPen, piX, piY, sizePx, sizePx)
                 Next
 
             ElseIf Form9.RadioButton7.Checked = True Then
@@ -232,18 +232,18 @@ Partial Public Class Form1
                     If cntY Mod 2 = 0 Then
                         For cntX As Double = 0 To Math.Floor(Math.Abs(myxp - enStartPointX) / (stoneMM / dodHenkann) / GazouKakudai)
                             Dim piX, piY As Integer
-                            piX = enStartPointX + sizeMM * cntX * tateSign - sizeMM / 2
-                            piY = enStartPointY + sizeMM * cntY * (Math.Sqrt(3) / 2) * yokoSign - sizeMM / 2
-                            g.DrawEllipse(myPen, piX, piY, sizeMM, sizeMM)
+                            piX = enStartPointX + sizePx * cntX * yokoSign - sizePx / 2
+                            piY = enStartPointY + sizePx * cntY * (Math.Sqrt(3) / 2) * tateSign - sizePx / 2
+                            g.DrawEllipse(myPen, piX, piY, sizePx, sizePx)
                         Next
                     Else
                         ' Odd rows start half a diameter further along and hold one stone fewer,
                         ' so they stay within the span of the even rows.
                         For cntX As Double = 0 To Math.Floor(Math.Abs(myxp - enStartPointX) / (stoneMM / dodHenkann) / GazouKakudai) - 1
                             Dim piX, piY As Integer
-                            piX = enStartPointX + (stoneMM / dodHenkann / 2) * tateSign * GazouKakudai + sizeMM * cntX * tateSign - sizeMM / 2
-                            piY = enStartPointY + sizeMM * cntY * (Math.Sqrt(3) / 2) * yokoSign - sizeMM / 2
-                            g.DrawEllipse(myPen, piX, piY, sizeMM, sizeMM)
+                            piX = enStartPointX + (stoneMM / dodHenkann / 2) * yokoSign * GazouKakudai + sizePx * cntX * yokoSign - sizePx / 2
+                            piY = enStartPointY + sizePx * cntY * (Math.Sqrt(3) / 2) * tateSign - sizePx / 2
+                            g.DrawEllipse(myPen, piX, piY, sizePx, sizePx)
 
                         Next
                     End If
@@ -254,7 +254,7 @@ Partial Public Class Form1
 
             SB_Color.Dispose()
         Else
-            g.DrawEllipse(myPen, myxp - sizeMM / 2, myyp - sizeMM / 2, sizeMM, sizeMM)
+            g.DrawEllipse(myPen, myxp - sizePx / 2, myyp - sizePx / 2, sizePx, sizePx)
         End If
 
         'エンドレス描画部----------------------------------------------------------
@@ -370,14 +370,14 @@ Partial Public Class Form1
                                 CheckBox8.Checked = False
                                 Exit Sub
                             End If
-                            Dim sinsize, sinMM As Int32
+                            Dim sinColor, sinSize As Int32
                             ' Candidates must share the clicked stone's colour and its row-2
                             ' diameter, not the row-3 millimetres. Row 5 is not checked, so
                             ' deleted entries match as well.
-                            sinsize = sinDatas(4, cnt)  '同じ色を捜索
-                            sinMM = sinDatas(2, cnt)    '同じ色、同じ大きさを捜索
+                            sinColor = sinDatas(4, cnt)  '同じ色を捜索
+                            sinSize = sinDatas(2, cnt)    '同じ色、同じ大きさを捜索
                             For cnt2 As Int32 = 1 To sinDatas.GetUpperBound(1)
-                                If sinsize = sinDatas(4, cnt2) AndAlso sinMM = sinDatas(2, cnt2) Then
+                                If sinColor = sinDatas(4, cnt2) AndAlso sinSize = sinDatas(2, cnt2) Then
                                     sinDatas(4, cnt2) = mystoneColor
                                 End If
                             Next
@@ -404,13 +404,13 @@ Partial Public Class Form1
                             sinDatas(5, cnt) = 0
                             Label7.Text = Int(Label7.Text) - 1
 
-                            Dim sinsize, sinMM As Int32
-                            sinsize = sinDatas(4, cnt)  '同じ色を捜索
-                            sinMM = sinDatas(2, cnt)
+                            Dim sinColor, sinSize As Int32
+                            sinColor = sinDatas(4, cnt)  '同じ色を捜索
+                            sinSize = sinDatas(2, cnt)
                             ' Only live stones and the clicked one count: a stone deleted earlier may
                             ' lie in a slot that another stone has taken since.
                             For cnt2 As Int32 = 1 To sinDatas.GetUpperBound(1)
-                                If sinsize = sinDatas(4, cnt2) AndAlso sinMM = sinDatas(2, cnt2) AndAlso (sinDatas(5, cnt2) = 1 OrElse cnt2 = cnt) Then
+                                If sinColor = sinDatas(4, cnt2) AndAlso sinSize = sinDatas(2, cnt2) AndAlso (sinDatas(5, cnt2) = 1 OrElse cnt2 = cnt) Then
                                     sinDatas(5, cnt2) = 0
                                     If cnt2 <> cnt Then Label7.Text = Int(Label7.Text) - 1
                                     ' Frees the grid slot whose top-left lies within half a slot

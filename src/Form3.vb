@@ -28,7 +28,7 @@ Public Class Form3
 
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ComboBox1.Items.AddRange(stoneTypes)
-        ComboBox1.Text = Form1.seTstoneType
+        ComboBox1.Text = Form1.setStoneType
         ComboBox2.Text = Form1.stoneTumi
         TextBox1.Text = Form1.pictureBwidth
         TextBox2.Text = Form1.pictureBhight
@@ -51,7 +51,7 @@ Public Class Form3
                 .pictureBwidth = CSng(TextBox1.Text)
                 .pictureBhight = CSng(TextBox2.Text)
                 .stoneType = ComboBox1.Text
-                .seTstoneType = ComboBox1.Text
+                .setStoneType = ComboBox1.Text
                 s_stoneSizeset(.stoneType)
                 .stoneTumi = ComboBox2.Text
                 If .stoneTumi = "整列埋め" Then

@@ -46,7 +46,7 @@ Public Class Form4
             Dim openfselection As String = ListView1.Items(Short.Parse(fileindex)).SubItems(1).Text
 
             Dim i As Integer = 0
-            Dim svskD As Integer = 0
+            Dim ZuIndex As Integer = 0
             Dim toba As String = ""
             ' The files are read as Shift_JIS, so Japanese values such as "整列埋め" compare equal to
             ' the literals below.
@@ -75,7 +75,7 @@ Public Class Form4
                         .pictureBwidth = point(0)
                         .pictureBhight = point(1)
                         .stoneType = point(2)
-                        .seTstoneType = point(2)
+                        .setStoneType = point(2)
                         Form9.ComboBox1.Text = point(2)
                         ' This call comes before the stoneTumi branches read .stoneMM.
                         Call Form3.s_stoneSizeset(.stoneType)
@@ -136,31 +136,31 @@ Public Class Form4
                     If i > 1 Then
                         Dim zuValue As Boolean = point(0).Contains("ZU/")
                         If zuValue = True Then
-                            ' svskD is raised before its first use, so the first ZU entry goes in
+                            ' ZuIndex is raised before its first use, so the first ZU entry goes in
                             ' column 1 and column 0 stays empty.
-                            svskD = svskD + 1
+                            ZuIndex = ZuIndex + 1
                             ' ReDim Preserve may only resize the last dimension, so entries grow
                             ' along the second index.
-                            ReDim Preserve .ZuColorDB(6, svskD)
+                            ReDim Preserve .ZuColorDB(6, ZuIndex)
                             Dim nnpoint() As String = point(0).Split("/")
 
-                            .ZuColorDB(0, svskD) = nnpoint(1)
+                            .ZuColorDB(0, ZuIndex) = nnpoint(1)
                             Dim tsspoint() As String = point(1).Split("/")
-                            .ZuColorDB(1, svskD) = tsspoint(0)
-                            .ZuColorDB(6, svskD) = tsspoint(1)
-                            .ZuColorDB(2, svskD) = point(2)
-                            .ZuColorDB(3, svskD) = point(3)
-                            .ZuColorDB(4, svskD) = point(4)
-                            .ZuColorDB(5, svskD) = point(5)
+                            .ZuColorDB(1, ZuIndex) = tsspoint(0)
+                            .ZuColorDB(6, ZuIndex) = tsspoint(1)
+                            .ZuColorDB(2, ZuIndex) = point(2)
+                            .ZuColorDB(3, ZuIndex) = point(3)
+                            .ZuColorDB(4, ZuIndex) = point(4)
+                            .ZuColorDB(5, ZuIndex) = point(5)
 
                         Else
-                            ReDim Preserve .sinDatas(5, i - 1 - svskD)
-                            .sinDatas(0, i - 1 - svskD) = point(0)
-                            .sinDatas(1, i - 1 - svskD) = point(1)
-                            .sinDatas(2, i - 1 - svskD) = point(2)
-                            .sinDatas(3, i - 1 - svskD) = point(3)
-                            .sinDatas(4, i - 1 - svskD) = point(4)
-                            .sinDatas(5, i - 1 - svskD) = point(5)
+                            ReDim Preserve .sinDatas(5, i - 1 - ZuIndex)
+                            .sinDatas(0, i - 1 - ZuIndex) = point(0)
+                            .sinDatas(1, i - 1 - ZuIndex) = point(1)
+                            .sinDatas(2, i - 1 - ZuIndex) = point(2)
+                            .sinDatas(3, i - 1 - ZuIndex) = point(3)
+                            .sinDatas(4, i - 1 - ZuIndex) = point(4)
+                            .sinDatas(5, i - 1 - ZuIndex) = point(5)
                         End If
                     End If
                 End With

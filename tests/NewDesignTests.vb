@@ -25,7 +25,7 @@ Public Class NewDesignTests
                   Assert.Equal("92", f1.Label6.Text)
                   Assert.Equal("0", f1.Label7.Text)
                   Assert.Equal(0, f1.sinDatas.GetUpperBound(1))
-                  Assert.Equal("SS16", f1.seTstoneType)
+                  Assert.Equal("SS16", f1.setStoneType)
                   Assert.Equal("", f1.openfilename)
                   Assert.Equal("行数：8", f1.ToolStripStatusLabel3.Text)
                   Assert.Equal(New Size(200, 120), f1.PictureBox1.Image.Size)
