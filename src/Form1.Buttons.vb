@@ -102,8 +102,8 @@ Partial Public Class Form1
                     Dim bln_bunkatu As Boolean = textkuw(4).Contains("/")
                     If bln_bunkatu = True Then
                         Dim strokuri() As String = textkuw(4).Split("/")
-                        offsetX = Convert.ToSingle(strokuri(0)) / 0.25
-                        offsetY = Convert.ToSingle(strokuri(1)) / 0.25
+                        offsetX = Convert.ToSingle(strokuri(0)) / dodHenkann
+                        offsetY = Convert.ToSingle(strokuri(1)) / dodHenkann
                         Label20.Text = strokuri(0)
                         Label21.Text = strokuri(1)
 
@@ -642,7 +642,7 @@ njsf:
         ' equal to offset × 0.25, as set when loading.
         offsetY = offsetY + 1
 
-        Me.Label21.Text = Me.Label21.Text + 0.25
+        Me.Label21.Text = Me.Label21.Text + dodHenkann
 
         Call s_stonehyoji()
     End Sub
@@ -651,7 +651,7 @@ njsf:
 
         offsetY = offsetY - 1
 
-        Me.Label21.Text = Me.Label21.Text - 0.25
+        Me.Label21.Text = Me.Label21.Text - dodHenkann
 
         Call s_stonehyoji()
     End Sub
@@ -662,7 +662,7 @@ njsf:
         offsetX = offsetX + 1
 
 
-        Me.Label20.Text = Me.Label20.Text + 0.25
+        Me.Label20.Text = Me.Label20.Text + dodHenkann
 
         Call s_stonehyoji()
     End Sub
@@ -672,7 +672,7 @@ njsf:
         offsetX = offsetX - 1
 
 
-        Me.Label20.Text = Me.Label20.Text - 0.25
+        Me.Label20.Text = Me.Label20.Text - dodHenkann
 
         Call s_stonehyoji()
     End Sub

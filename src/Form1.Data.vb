@@ -420,16 +420,15 @@ PassSinryou:
             Dim myfile As Boolean
             myfile = File.Exists(mPath & "\stone\" & openfilename)
             If myfile = True Then
-                Dim myans As String
+                Dim myans As DialogResult
                 myans = MessageBox.Show("上書きしますか？" & vbCrLf & "ﾌｧｲﾙ名称:" & openfilename, "保存", _
                 MessageBoxButtons.OKCancel)
 
-                ' myans holds the DialogResult as text. 2 is DialogResult.Cancel.
-                If myans = 2 Then Exit Sub
+                If myans = DialogResult.Cancel Then Exit Sub
             ElseIf myfile = False Then
-                Dim myans As String
+                Dim myans As DialogResult
                 myans = MessageBox.Show("保存しますか？" & vbCrLf & "ﾌｧｲﾙ名称:" & openfilename, "保存", MessageBoxButtons.OKCancel)
-                If myans = 2 Then Exit Sub
+                If myans = DialogResult.Cancel Then Exit Sub
             End If
             Dim objSw As StreamWriter = Nothing
             Dim myString As String = ""

@@ -100,8 +100,8 @@ Public Class Form4
                             Dim tstpoint() As String = point(4).Split("/")
                             ' The stored offsets are divided into 0.25 steps. For example,
                             ' "1.5/0.75" gives offsetX 6 and offsetY 3.
-                            .offsetX = Convert.ToSingle(tstpoint(0)) / 0.25
-                            .offsetY = Convert.ToSingle(tstpoint(1)) / 0.25
+                            .offsetX = Convert.ToSingle(tstpoint(0)) / Form1.dodHenkann
+                            .offsetY = Convert.ToSingle(tstpoint(1)) / Form1.dodHenkann
                             .Label20.Text = tstpoint(0)
                             .Label21.Text = tstpoint(1)
                         Else
