@@ -520,10 +520,9 @@ njsf:
         End If
 
         'マウス座標を取得
-        Dim sur As Integer = If(maeIchiX <> mouseIchiX Or maeIchiY <> mouseIchiY, 1, 0)
         ' A redraw happens only when the mouse has moved and more than 2 ticks have passed, so at
         ' most about every 300 ms.
-        If sur And TimeCount > 2 Then
+        If (maeIchiX <> mouseIchiX Or maeIchiY <> mouseIchiY) And TimeCount > 2 Then
 
             PictureBox1.Refresh()
 
@@ -761,11 +760,11 @@ njsf:
         Dim i As Integer = 0
         For i = 0 To 15
             ' The other 15 custom colour slots are filled with white.
-            sself(i) = System.Drawing.Color.FromArgb(CType(0, Byte), CType(255, Byte), CType(255, Byte), CType(255, Byte)).ToArgb()
+            sself(i) = System.Drawing.Color.FromArgb(0, 255, 255, 255).ToArgb()
         Next
         ' ColorDialog custom colours use the Win32 0x00BBGGRR layout, so B goes in the red slot
         ' and R in the blue slot. This makes slot 0 show the current background.
-        sself(0) = System.Drawing.Color.FromArgb(CType(0, Byte), backrgbB, backrgbG, backrgbR).ToArgb()
+        sself(0) = System.Drawing.Color.FromArgb(0, backrgbB, backrgbG, backrgbR).ToArgb()
 
         ColorDialog1.CustomColors = sself
 

@@ -96,7 +96,7 @@ loopX:
         End If
         ToolStripStatusLabel1.Text = "StoneSize：" & stoneTypemm
         Label10.Text = stoneType
-        Label3.Text = CInt(pictureBhight) & "×" & CInt(pictureBwidth)
+        Label3.Text = pictureBhight & "×" & pictureBwidth
     End Sub
 
 
@@ -105,7 +105,7 @@ loopX:
     ''' cancelled.
     ''' </summary>
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        My.Settings.C_kosa = CShort(TrackBar3.Value)
+        My.Settings.C_kosa = TrackBar3.Value
         My.Settings.extra = CheckBox5.Checked
         My.Settings.kari_En = CheckBox2.Checked
         My.Settings.mytop = CheckBox9.Checked
@@ -144,7 +144,7 @@ loopX:
                 s_Stonecolor()
             End If
             ToolStripStatusLabel1.Text = "StoneSize：" & stoneTypemm
-            Label3.Text = CInt(pictureBhight) & "×" & CInt(pictureBwidth)
+            Label3.Text = pictureBhight & "×" & pictureBwidth
             Label6.Text = 0
             Label7.Text = 0
             backrgbR = 0
@@ -167,7 +167,7 @@ loopX:
             ' This must run after the default file may have been created above.
             s_ColorDataIn()
             s_ZenStoneSample()
-            s_stoneSample(CInt(stoneSize), 1)
+            s_stoneSample(stoneSize, 1)
             mystoneColor = 1
             Label1.Text = "クリスタル"
 
@@ -372,7 +372,7 @@ PassSinryou:
         ListView1.Items(Short.Parse(mystr)).BackColor = Color.Aqua
         ' Sub-item 2 is the ID column, and its text must parse as a Short.
         mystoneColor = Short.Parse(ListView1.Items(Short.Parse(mystr)).SubItems.Item(2).Text)
-        s_stoneSample(CInt(stoneSize), mystoneColor)
+        s_stoneSample(stoneSize, mystoneColor)
         Beep()
     End Sub
 

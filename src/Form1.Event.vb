@@ -154,8 +154,8 @@ Partial Public Class Form1
                     For jj = 0 To mymax
                         ' The start point is in zoomed screen pixels, so the offset is scaled by
                         ' zoom and the sum divided by zoom to give s_stoneichi image dots.
-                        s_stoneichi(CSng((enStartPointX + stoneMM / dodHenkann * jj * myxk * GazouKakudai) / GazouKakudai),
-                                    CSng((enStartPointY + stoneMM / dodHenkann * ii * (Math.Sqrt(3) / 2) * myyk * GazouKakudai) / GazouKakudai))
+                        s_stoneichi((enStartPointX + stoneMM / dodHenkann * jj * myxk * GazouKakudai) / GazouKakudai,
+                                    (enStartPointY + stoneMM / dodHenkann * ii * (Math.Sqrt(3) / 2) * myyk * GazouKakudai) / GazouKakudai)
                     Next
                 Else
                     Dim mymax As Double
@@ -163,8 +163,8 @@ Partial Public Class Form1
                     ' the dragged width. A drag shorter than one pitch leaves them empty.
                     mymax = Math.Floor(Math.Abs(myxp - enStartPointX) / (stoneMM / dodHenkann) / GazouKakudai) - 1
                     For jj = 0 To mymax
-                        s_stoneichi(CSng((enStartPointX + stoneMM / dodHenkann / 2 * myxk * GazouKakudai + stoneMM / dodHenkann * jj * myxk * GazouKakudai) / GazouKakudai),
-                                    CSng((enStartPointY + stoneMM / dodHenkann * ii * (Math.Sqrt(3) / 2) * myyk * GazouKakudai) / GazouKakudai))
+                        s_stoneichi((enStartPointX + stoneMM / dodHenkann / 2 * myxk * GazouKakudai + stoneMM / dodHenkann * jj * myxk * GazouKakudai) / GazouKakudai,
+                                    (enStartPointY + stoneMM / dodHenkann * ii * (Math.Sqrt(3) / 2) * myyk * GazouKakudai) / GazouKakudai)
                     Next
                 End If
             Next
@@ -197,8 +197,8 @@ Partial Public Class Form1
         For i = 0 To kazu
             ' (en1X/langth, en1Y/langth) is the unit direction, so stones stay one pitch apart on
             ' any slope.
-            s_stoneichi(CSng((enStartPointX + (en1X / langth) * (stoneMM / dodHenkann) * i * GazouKakudai) / GazouKakudai),
-                        CSng((enStartPointY + (en1Y / langth) * (stoneMM / dodHenkann) * i * GazouKakudai) / GazouKakudai))
+            s_stoneichi((enStartPointX + (en1X / langth) * (stoneMM / dodHenkann) * i * GazouKakudai) / GazouKakudai,
+                        (enStartPointY + (en1Y / langth) * (stoneMM / dodHenkann) * i * GazouKakudai) / GazouKakudai)
         Next
         endkazu = sinDatas.GetUpperBound(1)
         enModoshisuu += 1
@@ -225,7 +225,7 @@ Partial Public Class Form1
         If Form9.RadioButton2.Checked Then
             For nn = 0 To mymax
                 For jj = 0 To Math.Floor(Math.Abs(myxp - enStartPointX) / (stoneMM / dodHenkann) / GazouKakudai) '横の線の描画
-                    s_stoneichi(CSng((enStartPointX + stoneMM / dodHenkann * jj * myxk * GazouKakudai) / GazouKakudai), CSng((enStartPointY + stoneMM / dodHenkann * nn * myyk * GazouKakudai) / GazouKakudai))
+                    s_stoneichi((enStartPointX + stoneMM / dodHenkann * jj * myxk * GazouKakudai) / GazouKakudai, (enStartPointY + stoneMM / dodHenkann * nn * myyk * GazouKakudai) / GazouKakudai)
                 Next
             Next
         ElseIf Form9.RadioButton4.Checked Then
@@ -233,7 +233,7 @@ Partial Public Class Form1
                 For kk = 0 To Math.Floor(Math.Abs(myxp - enStartPointX) / (stoneMM / dodHenkann) / GazouKakudai)
                     '外周のみ描画します
                     If Not (nn <> 0 And kk <> 0) Or Not (nn <> mymax And kk <> Math.Floor(Math.Abs(myxp - enStartPointX) / (stoneMM / dodHenkann) / GazouKakudai)) Then
-                        s_stoneichi(CSng((enStartPointX + stoneMM / dodHenkann * kk * myxk * GazouKakudai) / GazouKakudai), CSng((enStartPointY + stoneMM / dodHenkann * nn * myyk * GazouKakudai) / GazouKakudai))
+                        s_stoneichi((enStartPointX + stoneMM / dodHenkann * kk * myxk * GazouKakudai) / GazouKakudai, (enStartPointY + stoneMM / dodHenkann * nn * myyk * GazouKakudai) / GazouKakudai)
                     End If
                 Next
             Next
@@ -249,7 +249,7 @@ Partial Public Class Form1
         Dim ii As Single '壁用
         Dim enXMath, enYMath, enX, maxi As Single
         Dim kaiteisu As Single
-        Dim pointSu As Double = 20
+        Dim pointSu As Double
         pointSu = System.Math.Sqrt((myxp - enStartPointX) ^ 2 + (myyp - enStartPointY) ^ 2)
         ' The ring count is the radius integer-divided by the ring step. A radius of 100 with
         ' stoneSize 12 at zoom 1 gives 8, so rings sit at 100, 88, … 4 (nine in all), and the

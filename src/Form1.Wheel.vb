@@ -36,30 +36,25 @@ Partial Public Class Form1
             If freeFlug = "99" And ZukeikaigaFlug = False And enFlug = True Then
 
                 'カスタムシフトの時
-                items = Form9.ComboBox1.SelectedIndex
                 ' One standard notch is ±120, so ±100 ignores smaller partial deltas. A downward
                 ' notch selects the next item, and the index stops at 13. With nothing selected
                 ' (-1), it goes to 0.
                 If deltaData < -100 And items < 13 Then
                     Form9.ComboBox1.SelectedIndex = items + 1
 
-                    If 1 = 1 Then
-                        ' Refresh repaints synchronously, so the stone drawn afterwards is not
-                        ' overwritten by a pending paint.
-                        PictureBox1.Refresh()
+                    ' Refresh repaints synchronously, so the stone drawn afterwards is not
+                    ' overwritten by a pending paint.
+                    PictureBox1.Refresh()
 
-                        Call s_enStartIshi(mouseIchiX, mouseIchiY)
-                        Beep()
-                    End If
+                    Call s_enStartIshi(mouseIchiX, mouseIchiY)
+                    Beep()
                 End If
 
                 If deltaData > 100 And items > 0 Then
                     Form9.ComboBox1.SelectedIndex = items - 1
-                    If 1 = 1 Then
-                        PictureBox1.Refresh()
-                        Call s_enStartIshi(mouseIchiX, mouseIchiY)
-                        Beep()
-                    End If
+                    PictureBox1.Refresh()
+                    Call s_enStartIshi(mouseIchiX, mouseIchiY)
+                    Beep()
                 End If
 
             ElseIf ZukeikaigaFlug = True Then

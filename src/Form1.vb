@@ -81,9 +81,6 @@ Partial Public Class Form1
         g = PictureBox1.CreateGraphics()
 
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-        Dim stonepx As Int16
-        stonepx = TrackBar2.Value
-
         Dim myPen As Pen
         myPen = New Pen(Color.FromArgb(mystoneColorArray(0), mystoneColorArray(1), mystoneColorArray(2)), 1)
 
@@ -119,12 +116,10 @@ Partial Public Class Form1
             If (myyp - enStartPointY) < 0 Then
                 tateSign = -1
             End If
-            Dim enStoneSuu As Integer
-
             If Form9.RadioButton1.Checked = True Or Form9.RadioButton3.Checked = True Then
                 'bairitu*stoneのサイズ=半径
                 'ユーザーが指定した大きさで、ストーンが敷き詰めるとき
-                Dim R As Double = 20
+                Dim R As Double
                 R = Math.Sqrt((myxp - enStartPointX) ^ 2 + (myyp - enStartPointY) ^ 2)
                 '|AB|＝Rの円を手書き円で結んで敷き詰めているときのストーンの個数=bairtistu
                 Dim oneStoneSize As Single

@@ -47,7 +47,6 @@ Public Class Form4
 
             Dim i As Integer = 0
             Dim ZuIndex As Integer = 0
-            Dim toba As String = ""
             ' The files are read as Shift_JIS, so Japanese values such as "整列埋め" compare equal to
             ' the literals below.
             sr = New StreamReader(openfselection, Encoding.GetEncoding("shift_jis"))
@@ -239,7 +238,6 @@ skipLoad:
             Dim dlgre As DialogResult = OpenFileDialog1.ShowDialog()
 
             Dim filetypename As String = ""
-            Dim filename As String = ""
             If dlgre = Windows.Forms.DialogResult.OK Then
                 Dim filematu As String = OpenFileDialog1.FileName
                 sr = New StreamReader(filematu, Encoding.GetEncoding("shift_jis"))
@@ -309,9 +307,7 @@ skipLoad:
             Dim getindex As DialogResult = SaveFileDialog1.ShowDialog()
 
             Dim filetypename As String = ""
-            Dim filename As String = ""
             If getindex = Windows.Forms.DialogResult.OK Then
-                Dim filematu As String = SaveFileDialog1.FileName
                 ' The stored file's header is checked before it is copied out, so only "BVSD2"
                 ' files are exported.
                 sr = New StreamReader(ListView1.Items(Short.Parse(fileindex)).SubItems(1).Text, Encoding.GetEncoding("shift_jis"))
