@@ -74,7 +74,6 @@ Partial Public Class Form1
                     pictureBwidth = Convert.ToInt16(textkuw(0))
                     pictureBhight = Convert.ToInt32(textkuw(1))
                     stoneType = textkuw(2)
-                    'setStoneType
                     setStoneType = textkuw(2)
                     Form3.s_stoneSizeset(stoneType)
 

@@ -179,7 +179,6 @@ Partial Public Class Form1
         enModoshiData(enModoshisuu) = enowari - enkaishi
     End Sub
     Private Sub s_enChokusenn(myxp As Single, myyp As Single)
-        '３－４－〇		
         Dim en1X As Single = myxp - enStartPointX
         Dim en1Y As Single = myyp - enStartPointY
         Dim langth As Single = Math.Sqrt((en1X ^ 2) + (en1Y ^ 2))
@@ -206,7 +205,7 @@ Partial Public Class Form1
         enModoshiData(enModoshisuu) = endkazu - startKazu
     End Sub
     Private Sub s_enSikakuKaiga(myxp As Single, myyp As Single)
-        '3-3-〇　星を描画しようとして断念。
+        '星を描画しようとして断念。
         Dim startKazu, endkazu As Integer
         startKazu = sinDatas.GetUpperBound(1)
         Dim myxk As SByte = 1

@@ -12,11 +12,6 @@ Partial Public Class Form1
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents CheckBox10 As System.Windows.Forms.CheckBox
 
-#Region "    変数"
-
-
-#End Region
-
     ''' <summary>
     ''' Wheel handling has two modes. The custom-shift step needs freeFlug "99", enFlug set and
     ''' ZukeikaigaFlug clear; otherwise ZukeikaigaFlug alone selects the tab's size trackbar.
