@@ -304,10 +304,10 @@ skipLoad:
             SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.Desktop '指定
             SaveFileDialog1.Filter = "テキストファイル(*.txt)|*.txt"
             SaveFileDialog1.FileName = ListView1.Items(Short.Parse(fileindex)).SubItems(0).Text
-            Dim getindex As DialogResult = SaveFileDialog1.ShowDialog()
+            Dim dlgre As DialogResult = SaveFileDialog1.ShowDialog()
 
             Dim filetypename As String = ""
-            If getindex = Windows.Forms.DialogResult.OK Then
+            If dlgre = Windows.Forms.DialogResult.OK Then
                 ' The stored file's header is checked before it is copied out, so only "BVSD2"
                 ' files are exported.
                 sr = New StreamReader(ListView1.Items(Short.Parse(fileindex)).SubItems(1).Text, Encoding.GetEncoding("shift_jis"))
